@@ -60,7 +60,7 @@ Public Class Dictionaries
     End Property
 
     <GlobalizedProperty("Movie Characters (D)", _
-                      Description:="Given names dictionary.")> _
+                      Description:="Movie characters dictionary.")> _
     <System.ComponentModel.CategoryAttribute("Topical Dictionaries"), _
     GlobalizedCategory("Topical Dictionaries")> _
     Public Property MovieCharactersDictionary() As Dictionary
