@@ -68,30 +68,21 @@ Public Class GridTests
 
     <Fact>
     Public Sub ListsKeepOrderAndRemoveTheFirstOccurrence()
-        Dim a As New CustomDictionary, b As New CustomDictionary, c As New CustomDictionary
-        Dim list As New CustomDictionariesCollection
+        CheckList(New CustomDictionariesCollection, New CustomDictionary, New CustomDictionary, New CustomDictionary)
+        CheckList(New DBDictionariesCollection, New DBDictionary, New DBDictionary, New DBDictionary)
+    End Sub
+
+    ' Late bound, so that the typed members of either list are called.
+    Private Shared Sub CheckList(list As Object, a As Object, b As Object, c As Object)
         Assert.Equal(0, list.Add(a))
         Assert.Equal(1, list.Add(b))
         list.Insert(1, c)
         list.Add(a)
         list.Remove(a)
-        Assert.Equal({c, b, a}, list.Cast(Of CustomDictionary))
+        Assert.Equal({c, b, a}, DirectCast(list, IEnumerable).Cast(Of Object))
         Assert.True(list.Contains(b))
         Assert.Equal(2, list.IndexOf(a))
         list.Clear()
         Assert.Equal(-1, list.IndexOf(a))
-
-        Dim x As New DBDictionary, y As New DBDictionary, z As New DBDictionary
-        Dim dbList As New DBDictionariesCollection
-        Assert.Equal(0, dbList.Add(x))
-        Assert.Equal(1, dbList.Add(y))
-        dbList.Insert(1, z)
-        dbList.Add(x)
-        dbList.Remove(x)
-        Assert.Equal({z, y, x}, dbList.Cast(Of DBDictionary))
-        Assert.True(dbList.Contains(y))
-        Assert.Equal(2, dbList.IndexOf(x))
-        dbList.Clear()
-        Assert.Equal(-1, dbList.IndexOf(x))
     End Sub
 End Class
