@@ -9,8 +9,7 @@ Public Class GridTests
     Public Sub DictionariesShowGlobalizedEntriesAndOneEntryPerUserDictionary()
         vGenMode = Engine.GenMode.Password
         vDictionaries = New Dictionaries()
-        Dim cities As New CustomDictionary With {.Name = "Cities"}
-        vDictionaries.CustomDictionaries.Add(cities)
+        vDictionaries.CustomDictionaries.Add(New CustomDictionary With {.Name = "Cities"})
         vDictionaries.CustomDictionaries.Add(New CustomDictionary With {.Name = "Pets"})
 
         Dim props = TypeDescriptor.GetProperties(vDictionaries, Browsable)
