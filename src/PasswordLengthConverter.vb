@@ -35,8 +35,6 @@ Friend Class PasswordLengthConverter
                 Dim stx() As String
 
                 s = Trim(CType(value, String))
-                Dim separator As String
-                separator = ""
                 stx = Split(s, ",")
                 If Not IsNothing(stx) Then
                     Dim dm As New PasswordLength()
