@@ -303,17 +303,17 @@ Class CustomDictionaryPropertyDescriptor
     ' SetValue sets the property value. In this case 'value' is the new value typed into the
     ' PropertyGrid.
     Public Overrides Sub SetValue(ByVal o As Object, ByVal value As Object)
-        Dim [MyClass] As Dictionaries
-        [MyClass] = DirectCast(o, Dictionaries)
+        Dim component As Dictionaries
+        component = DirectCast(o, Dictionaries)
 
-        If Not ([MyClass] Is Nothing) Then
-            Dim pdc As System.ComponentModel.PropertyDescriptor = System.ComponentModel.TypeDescriptor.GetProperties([MyClass])("Dictionaries")
+        If Not (component Is Nothing) Then
+            Dim pdc As System.ComponentModel.PropertyDescriptor = System.ComponentModel.TypeDescriptor.GetProperties(component)("Dictionaries")
 
         End If
 
         ' Replaces the entry in place at the same index. The entry's position and the descriptor's
         ' name do not change.
-        [MyClass].CustomDictionaries(index) = value
+        component.CustomDictionaries(index) = value
     End Sub
 
     Public Overrides Sub ResetValue(ByVal o As Object)
@@ -391,15 +391,15 @@ Class DBDictionaryPropertyDescriptor
     ' SetValue sets the property value. In this case 'value' is the new value typed into the
     ' PropertyGrid.
     Public Overrides Sub SetValue(ByVal o As Object, ByVal value As Object)
-        Dim [MyClass] As DBDictionaries
-        [MyClass] = DirectCast(o, DBDictionaries)
+        Dim component As DBDictionaries
+        component = DirectCast(o, DBDictionaries)
 
-        If Not ([MyClass] Is Nothing) Then
-            Dim pdc As System.ComponentModel.PropertyDescriptor = System.ComponentModel.TypeDescriptor.GetProperties([MyClass])("DBDictionaries")
+        If Not (component Is Nothing) Then
+            Dim pdc As System.ComponentModel.PropertyDescriptor = System.ComponentModel.TypeDescriptor.GetProperties(component)("DBDictionaries")
         End If
 
         ' Replaces the entry in place at the same index of the object passed in.
-        [MyClass].DBDictionaries(index) = value
+        component.DBDictionaries(index) = value
     End Sub
 
     Public Overrides Sub ResetValue(ByVal o As Object)
