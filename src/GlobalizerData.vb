@@ -119,7 +119,7 @@ Public Class DictionariesPropertyDescriptor
     ''' tail on every call, so the grid follows added or removed dictionaries.
     ''' </summary>
     Public Function GetProperties() As System.ComponentModel.PropertyDescriptorCollection Implements System.ComponentModel.ICustomTypeDescriptor.GetProperties
-        Dim optimizedProps As PropertyDescriptorCollection
+        Dim reflectedProps As PropertyDescriptorCollection
         Dim pd As PropertyDescriptor
         Dim c, p As Integer
         ' The base list is built only on the first call and then cached. An attribute filter
@@ -127,10 +127,10 @@ Public Class DictionariesPropertyDescriptor
         If globalizedProps Is Nothing Then
             ' Passing True bypasses this class's own ICustomTypeDescriptor. Without it the call
             ' would come back into GetProperties and recurse without end.
-            optimizedProps = TypeDescriptor.GetProperties(Me, True)
+            reflectedProps = TypeDescriptor.GetProperties(Me, True)
             globalizedProps = New PropertyDescriptorCollection(Nothing)
 
-            For Each pd In optimizedProps
+            For Each pd In reflectedProps
                 globalizedProps.Add(New GlobalizedPropertyDescriptor(pd))
             Next
             globalizedProps.Add(New NumDictionariesPropertyDescriptor(Me))
@@ -161,14 +161,14 @@ Public Class DictionariesPropertyDescriptor
     ''' cached base list.
     ''' </summary>
     Public Function GetProperties(ByVal Attribute() As System.Attribute) As System.ComponentModel.PropertyDescriptorCollection Implements System.ComponentModel.ICustomTypeDescriptor.GetProperties
-        Dim optimizedProps As PropertyDescriptorCollection
+        Dim reflectedProps As PropertyDescriptorCollection
         Dim pd As PropertyDescriptor
         Dim c, p As Integer
         If globalizedProps Is Nothing Then
-            optimizedProps = TypeDescriptor.GetProperties(Me, Attribute, True)
+            reflectedProps = TypeDescriptor.GetProperties(Me, Attribute, True)
             globalizedProps = New PropertyDescriptorCollection(Nothing)
 
-            For Each pd In optimizedProps
+            For Each pd In reflectedProps
                 globalizedProps.Add(New GlobalizedPropertyDescriptor(pd))
             Next
             globalizedProps.Add(New NumDictionariesPropertyDescriptor(Me))
@@ -523,16 +523,16 @@ Public Class DBDictionariesPropertyDescriptor
     ''' per data-bound dictionary, with the tail rebuilt on each call.
     ''' </summary>
     Public Function GetProperties() As System.ComponentModel.PropertyDescriptorCollection Implements System.ComponentModel.ICustomTypeDescriptor.GetProperties
-        Dim optimizedProps As PropertyDescriptorCollection
+        Dim reflectedProps As PropertyDescriptorCollection
         Dim pd As PropertyDescriptor
         Dim c, p As Integer
         ' The base list is built once and cached. A later attribute filter does not change it.
         If globalizedProps Is Nothing Then
             ' True bypasses this class's own descriptor so that the call does not recurse.
-            optimizedProps = TypeDescriptor.GetProperties(Me, True)
+            reflectedProps = TypeDescriptor.GetProperties(Me, True)
             globalizedProps = New PropertyDescriptorCollection(Nothing)
 
-            For Each pd In optimizedProps
+            For Each pd In reflectedProps
                 globalizedProps.Add(New GlobalizedPropertyDescriptor(pd))
             Next
             globalizedProps.Add(New NumDBDictionariesPropertyDescriptor(Me))
@@ -557,14 +557,14 @@ Public Class DBDictionariesPropertyDescriptor
     End Function
 
     Public Function GetProperties(ByVal Attribute() As System.Attribute) As System.ComponentModel.PropertyDescriptorCollection Implements System.ComponentModel.ICustomTypeDescriptor.GetProperties
-        Dim optimizedProps As PropertyDescriptorCollection
+        Dim reflectedProps As PropertyDescriptorCollection
         Dim pd As PropertyDescriptor
         Dim c, p As Integer
         If globalizedProps Is Nothing Then
-            optimizedProps = TypeDescriptor.GetProperties(Me, Attribute, True)
+            reflectedProps = TypeDescriptor.GetProperties(Me, Attribute, True)
             globalizedProps = New PropertyDescriptorCollection(Nothing)
 
-            For Each pd In optimizedProps
+            For Each pd In reflectedProps
                 globalizedProps.Add(New GlobalizedPropertyDescriptor(pd))
             Next
             globalizedProps.Add(New NumDBDictionariesPropertyDescriptor(Me))
