@@ -32,18 +32,18 @@ Friend Class PasswordLengthConverter
             Try
 
                 Dim s As String
-                Dim stx() As String
+                Dim parts() As String
 
                 s = Trim(CType(value, String))
-                stx = Split(s, ",")
-                If Not IsNothing(stx) Then
-                    Dim dm As New PasswordLength()
-                    If Not IsNothing(stx(0)) Then dm.Min = CInt(stx(0))
+                parts = Split(s, ",")
+                If Not IsNothing(parts) Then
+                    Dim length As New PasswordLength()
+                    If Not IsNothing(parts(0)) Then length.Min = CInt(parts(0))
                     ' Text without a comma has no second element, so this index fails and is
                     ' reported below. Elements after the second are ignored, so "6, 12, 20" gives
                     ' 6 and 12. Min is not checked against Max.
-                    If Not IsNothing(stx(1)) Then dm.Max = CInt(stx(1))
-                    Return dm
+                    If Not IsNothing(parts(1)) Then length.Max = CInt(parts(1))
+                    Return length
                 End If
 
             Catch eT As Exception
@@ -68,12 +68,12 @@ Friend Class PasswordLengthConverter
 
         If destinationType Is GetType(String) Then
             If TypeOf value Is PasswordLength Then
-                Dim dm As PasswordLength = _
+                Dim length As PasswordLength = _
                 CType(value, PasswordLength)
 
                 ' This comma-and-space format is what ConvertFrom splits back; culture is not
                 ' used.
-                Return dm.Min & ", " & dm.Max
+                Return length.Min & ", " & length.Max
 
             End If
         End If
